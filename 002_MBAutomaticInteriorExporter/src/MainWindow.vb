@@ -208,6 +208,7 @@ Class MainWindow
         Do Until MTDProcess.StandardOutput.EndOfStream
             CommandLineLogWindow.CommandLineText.Text = CommandLineLogWindow.CommandLineText.Text & MTDProcess.StandardOutput.ReadLine & vbCrLf
         Loop
+        MTDProcess.WaitForExit()
 
         ' The exit code is only checked when halting is enabled. Otherwise a failed export still
         ' reports success and may start the game.
