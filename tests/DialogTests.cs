@@ -1,4 +1,5 @@
 using System;
+using System.Diagnostics;
 using System.Drawing;
 using System.IO;
 using System.Linq;
@@ -45,6 +46,25 @@ namespace MarbleBlastTools.Tests
             File.WriteAllText(file, "not a picture");
 
             Assert.ThrowsAny<Exception>(() => new FSImage(file));
+        }
+
+        [Fact]
+        public void FullScreenImageWithNoFileReportsTheErrorAndWaitsForEnter()
+        {
+            var start = new ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FullScreenImage.exe"));
+            start.UseShellExecute = false;
+            start.RedirectStandardInput = true;
+            start.RedirectStandardOutput = true;
+            using (Process program = Process.Start(start))
+            {
+                program.StandardInput.WriteLine();
+                string output = program.StandardOutput.ReadToEnd();
+                program.WaitForExit();
+
+                Assert.Contains("ERROR:Error opening file!", output);
+                Assert.Contains("IndexOutOfRangeException", output);
+                Assert.EndsWith("Press enter to continue!" + Environment.NewLine + "Thanks for using! Bye!" + Environment.NewLine, output);
+            }
         }
 
         [Fact]

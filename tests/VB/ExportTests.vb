@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Threading
-Imports MBAutomaticInteriorExporter
-Imports Xunit
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class ExportTests

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports MBAutomaticInteriorExporter
-Imports Xunit
-
 Public Class MainWindowTests
     Private Shared Function NewFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
@@ -39,6 +35,49 @@ Public Class MainWindowTests
 
         Assert.Empty(window.MapListBox.Items)
         Assert.StartsWith("Error: No files exist at all in this directory.", window.StatusText.Text)
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsVersionAndCheckBoxesEnableTheirFields()
+        Dim window As MainWindow = OpenWindow("")
+
+        Assert.EndsWith(" - version 1.0", window.Text)
+        For Each box As Boolean In {True, False}
+            window.CustomTexCheckBox.Checked = box
+            window.MoveInteriorCheckBox.Checked = box
+            window.RunGameCheckBox.Checked = box
+            Assert.Equal(box, window.TextureDirButton.Enabled)
+            Assert.Equal(box, window.InteriorsDirText.Enabled)
+            Assert.Equal(box, window.GameExecButton.Enabled)
+        Next
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineButtonShowsAndHidesTheLog()
+        Dim window As MainWindow = OpenWindow("")
+        Dim log As CommandLineLogWindow = Global.MBAutomaticInteriorExporter.My.MyProject.Forms.CommandLineLogWindow
+
+        window.CommandLineButton.PerformClick()
+        Assert.True(log.Visible)
+        window.CommandLineButton.PerformClick()
+        Assert.False(log.Visible)
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StatusGoesBackToIdleAfterThreeSeconds()
+        Dim window As MainWindow = OpenWindow(NewFolder())
+        window.RefreshButton.PerformClick()
+        Dim shown As DateTime = DateTime.Now
+
+        Do While window.StatusText.Text <> "Status: Idle." And DateTime.Now < shown.AddSeconds(10)
+            Application.DoEvents()
+        Loop
+
+        Assert.Equal("Status: Idle.", window.StatusText.Text)
+        Assert.InRange((DateTime.Now - shown).TotalSeconds, 2.9, 5)
         window.Close()
     End Sub
 End Class
