@@ -70,7 +70,6 @@ namespace MarbleBlastTools.Tests
         [Fact]
         public void SendFeedbackMailsTheReportThroughTheRelay()
         {
-            string outbox = web.Outbox;
             string shown = null;
             using (var form = new SendFeedback("System.Exception: report & details"))
             using (var timer = new Timer { Interval = 100 })
@@ -89,9 +88,10 @@ namespace MarbleBlastTools.Tests
                 form.Controls.OfType<Button>().Single(b => b.Text == "Send").PerformClick();
             }
 
+            string outbox = File.ReadAllText(web.Outbox);
             Assert.Contains("SSMAIL: Sucess!", shown);
-            Assert.Contains("text: System.Exception: report & details", File.ReadAllText(outbox));
-            Assert.Contains("to: feedback@toolsite.example", File.ReadAllText(outbox));
+            Assert.Contains("text: System.Exception: report & details", outbox);
+            Assert.Contains("to: feedback@toolsite.example", outbox);
         }
     }
 }

@@ -1,5 +1,5 @@
-using System.IO;
 using System;
+using System.IO;
 using LanraTec.IO;
 using PELMEZA.Ogg;
 using PELMEZA.Paths;

@@ -37,6 +37,7 @@ namespace MarbleBlastMap2Dif
             foreach (string raw in File.ReadAllLines(map))
             {
                 string line = raw.Trim();
+                Match face = Face.Match(line);
                 if (line == "{")
                 {
                     depth++;
@@ -44,7 +45,7 @@ namespace MarbleBlastMap2Dif
                     else if (depth == 2) brushes++;
                 }
                 else if (line == "}") depth--;
-                else if (depth == 2 && Face.IsMatch(line)) textures.Add(Face.Match(line).Groups[1].Value);
+                else if (depth == 2 && face.Success) textures.Add(face.Groups[1].Value);
                 else if (depth == 0 && line.Length > 0 && !line.StartsWith("//"))
                     return Fail("not a map file: " + map);
                 if (depth < 0 || depth > 2) return Fail("unbalanced braces in " + map);
