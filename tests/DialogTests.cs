@@ -92,6 +92,7 @@ namespace MarbleBlastTools.Tests
             Assert.Contains("SSMAIL: Sucess!", shown);
             Assert.Contains("text: System.Exception: report & details", outbox);
             Assert.Contains("to: feedback@toolsite.example", outbox);
+            Assert.Contains("from: Marble Blast Mods Creator", outbox);
         }
     }
 }

@@ -66,13 +66,15 @@ Class MainWindow
         If MapsDirText.Text = Nothing Then
             SendStatusMessage("Choose a directory for where your Marble Blast .map files are stored.", True)
         Else
-            MapDirList = Directory.GetFiles(MapsDirText.Text)
+            Try
+                MapDirList = Directory.GetFiles(MapsDirText.Text)
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                MapDirList = New String() {}
+            End Try
 
             If MapDirList.Length > 0 Then
                 For i = 0 To MapDirList.Length - 1
-                    ' Under the default binary comparison this is case-sensitive, so ".MAP" files
-                    ' are not listed.
-                    If StrComp(Path.GetExtension(MapDirList(i)), ".map") = 0 Then
+                    If StrComp(Path.GetExtension(MapDirList(i)), ".map", CompareMethod.Text) = 0 Then
                         MapListBox.Items.Add(Path.GetFileName(MapDirList(i)))
                         MapFileCount = MapFileCount + 1
                     End If
@@ -214,6 +216,7 @@ Class MainWindow
         ' reports success and may start the game.
         If (HaltCheckBox.Checked = True And MTDProcess.ExitCode <> 0) Then
             SendStatusMessage("An error resulted from exporting the map - the operation has been cancelled.", True)
+            MTDProcess.Close()
             Exit Sub
         End If
 
@@ -241,6 +244,7 @@ Class MainWindow
 
             MTDProcess.Start()
         End If
+        MTDProcess.Close()
 
     End Sub
 

@@ -21,7 +21,7 @@ namespace SimpleServerDB
 
             // Each value is percent-escaped so spaces, ampersands or equals signs cannot break the
             // query string; a null argument throws here.
-            StringBuilder data = new StringBuilder("http://www.mailrelay.example/ss/ssmail.php?to=" + Uri.EscapeDataString(To.ToString()) + "&subject=" + Uri.EscapeDataString(Subject.ToString()) + "&text=" + Uri.EscapeDataString(Text.ToString()));
+            StringBuilder data = new StringBuilder("http://www.mailrelay.example/ss/ssmail.php?from=" + Uri.EscapeDataString(From.ToString()) + "&to=" + Uri.EscapeDataString(To.ToString()) + "&subject=" + Uri.EscapeDataString(Subject.ToString()) + "&text=" + Uri.EscapeDataString(Text.ToString()));
 
             client.Navigate(data.ToString());
         }
@@ -32,6 +32,7 @@ namespace SimpleServerDB
             {
                 MessageBox.Show("SSMAIL: Sucess!");
             }
+            ((WebBrowser)sender).Dispose();
         }
     }
 }

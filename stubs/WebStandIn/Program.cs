@@ -3,7 +3,7 @@
 // Started as: WebStandIn [port] [site folder] [outbox file]   (defaults: 8080, site beside this
 // program, outbox.txt in the current folder)
 // - www.toolsite.example: serves the files of the site folder (version.txt among them).
-// - www.mailrelay.example/ss/ssmail.php?to=..&subject=..&text=..: appends the mail to the outbox
+// - www.mailrelay.example/ss/ssmail.php?from=..&to=..&subject=..&text=..: appends the mail to the outbox
 //   file and answers OK.
 using System;
 using System.IO;

@@ -13,7 +13,7 @@ Public Class MainWindowTests
     End Function
 
     <Fact>
-    Public Sub RefreshListsOnlyLowerCaseMapFiles()
+    Public Sub RefreshListsMapFilesOfAnyCase()
         Dim maps As String = NewFolder()
         For Each name As String In {"a.map", "B.MAP", "c.txt"}
             File.WriteAllText(Path.Combine(maps, name), "")
@@ -22,20 +22,22 @@ Public Class MainWindowTests
 
         window.RefreshButton.PerformClick()
 
-        Assert.Equal({"a.map"}, window.MapListBox.Items.Cast(Of String)().ToArray())
-        Assert.Equal("Status: Success! There were 1 map files found!", window.StatusText.Text)
+        Assert.Equal({"B.MAP", "a.map"}, window.MapListBox.Items.Cast(Of String)().OrderBy(Function(name) name, StringComparer.Ordinal).ToArray())
+        Assert.Equal("Status: Success! There were 2 map files found!", window.StatusText.Text)
         window.Close()
     End Sub
 
     <Fact>
-    Public Sub RefreshOnEmptyFolderGivesError()
-        Dim window As MainWindow = OpenWindow(NewFolder())
+    Public Sub RefreshOnEmptyOrMissingFolderGivesError()
+        For Each folder As String In {NewFolder(), Path.Combine(NewFolder(), "gone")}
+            Dim window As MainWindow = OpenWindow(folder)
 
-        window.RefreshButton.PerformClick()
+            window.RefreshButton.PerformClick()
 
-        Assert.Empty(window.MapListBox.Items)
-        Assert.StartsWith("Error: No files exist at all in this directory.", window.StatusText.Text)
-        window.Close()
+            Assert.Empty(window.MapListBox.Items)
+            Assert.StartsWith("Error: No files exist at all in this directory.", window.StatusText.Text)
+            window.Close()
+        Next
     End Sub
 
     <Fact>
@@ -58,9 +60,13 @@ Public Class MainWindowTests
     Public Sub CommandLineButtonShowsAndHidesTheLog()
         Dim window As MainWindow = OpenWindow("")
         Dim log As CommandLineLogWindow = Global.MBAutomaticInteriorExporter.My.MyProject.Forms.CommandLineLogWindow
+        Dim logFocused As Integer = 0
+        AddHandler log.CommandLineText.GotFocus, Sub() logFocused += 1
 
         window.CommandLineButton.PerformClick()
         Assert.True(log.Visible)
+        ' Shown, then focused by the button: the log's own handler must not hand focus back again.
+        Assert.InRange(logFocused, 1, 2)
         window.CommandLineButton.PerformClick()
         Assert.False(log.Visible)
         window.Close()
