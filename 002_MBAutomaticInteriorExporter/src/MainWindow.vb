@@ -202,7 +202,12 @@ Class MainWindow
 
         SendStatusMessage("Exporting the map...", False)
 
-        MTDProcess.Start()
+        Try
+            MTDProcess.Start()
+        Catch ex As System.ComponentModel.Win32Exception
+            SendStatusMessage("Choose the location of the ""MarbleBlastMap2Dif.exe"" executable.", True)
+            Exit Sub
+        End Try
 
         CommandLineLogWindow.CommandLineText.Text = Nothing
         ' The UI thread blocks here until the converter closes its output. Draining the pipe to
@@ -242,7 +247,11 @@ Class MainWindow
 
             SendStatusMessage("Running the game...", False)
 
-            MTDProcess.Start()
+            Try
+                MTDProcess.Start()
+            Catch ex As System.ComponentModel.Win32Exception
+                SendStatusMessage("Choose the location of your game's ""marbleblast.exe"" or ""MarbleBlastGold.exe"" executable.", True)
+            End Try
         End If
         MTDProcess.Close()
 

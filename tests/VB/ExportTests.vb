@@ -85,7 +85,9 @@ Public Class ExportTests
                                                     Window.GameExecText.Text = "game.exe"
                                                     Window.InteriorsDirText.Text = ""
                                                 End Sub, "Choose a directory for the location of your game's"),
-            New KeyValuePair(Of Action, String)(Sub() Window.InteriorsDirText.Text = "interiors", "You need to select a .map file")
+            New KeyValuePair(Of Action, String)(Sub() Window.InteriorsDirText.Text = Path.Combine(Root, "game/marble/data/interiors"), "You need to select a .map file"),
+            New KeyValuePair(Of Action, String)(Sub() Window.MapListBox.SelectedItem = "level.map", "Choose the location of the ""MarbleBlastMap2Dif.exe"""),
+            New KeyValuePair(Of Action, String)(Sub() Window.MTDExecText.Text = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MarbleBlastMap2Dif.exe"), "Choose the location of your game's")
         }
         For Each stepAndMessage As KeyValuePair(Of Action, String) In steps
             stepAndMessage.Key.Invoke()
