@@ -191,7 +191,6 @@ Class MainWindow
         MapProcessParameters = "-" & "o" & " " & """" & InteriorDir & """" & " " & "-t" & " " & """" & TextureDir & """" & " " & """" & MapsDirText.Text & "\" & MapListBox.GetItemText(MapListBox.SelectedItem) & """"
 
         MTDProcess = New Process()
-        LastMousePos = New Point()
         LastMousePos = Cursor.Position
 
         MTDProcess.StartInfo.RedirectStandardOutput = True
@@ -257,7 +256,7 @@ Class MainWindow
 
     End Sub
 
-    Private Sub TexEqualsMapsCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomTexCheckBox.CheckedChanged
+    Private Sub CustomTexCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomTexCheckBox.CheckedChanged
         If CustomTexCheckBox.Checked = True Then
             Label4.Enabled = True
             TextureDirText.Enabled = True
