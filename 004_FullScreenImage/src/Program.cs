@@ -19,8 +19,8 @@ namespace FullScreenImage
             try {
                 // With no argument, args[0] throws IndexOutOfRangeException, which the catch below
                 // reports as a file-open error instead of crashing.
-                Console.WriteLine(args[0].ToString());
-                FSImage f = new FSImage(args[0].ToString());
+                Console.WriteLine(args[0]);
+                FSImage f = new FSImage(args[0]);
                 // ShowDialog blocks until the form closes, so the farewell line prints only
                 // afterwards.
                 f.ShowDialog();

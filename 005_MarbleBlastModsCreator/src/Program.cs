@@ -38,15 +38,15 @@ namespace Marble_Blast_Mods_Creator
             }
             // Only the first argument is read and compared exactly and case-sensitively; any
             // further arguments are ignored.
-            if (args[0].ToString() == "-install")
+            if (args[0] == "-install")
             {
                 Application.Run(new Settings());
             }
-            else if (args[0].ToString() == "-nocheckforupdate")
+            else if (args[0] == "-nocheckforupdate")
             {
                 Application.Run(new Form1(false, false));
             }
-            else if (args[0].ToString() == "-frommbmm")
+            else if (args[0] == "-frommbmm")
             {
                 Application.Run(new Form1(false, true));
             }
