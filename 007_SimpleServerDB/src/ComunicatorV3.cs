@@ -1,6 +1,5 @@
 using System;
 using System.Security.Cryptography;
-using System.Text;
 using System.Windows.Forms;
 
 namespace SimpleServerDB
@@ -21,9 +20,7 @@ namespace SimpleServerDB
 
             // Each value is percent-escaped so spaces, ampersands or equals signs cannot break the
             // query string; a null argument throws here.
-            StringBuilder data = new StringBuilder("http://www.mailrelay.example/ss/ssmail.php?from=" + Uri.EscapeDataString(From.ToString()) + "&to=" + Uri.EscapeDataString(To.ToString()) + "&subject=" + Uri.EscapeDataString(Subject.ToString()) + "&text=" + Uri.EscapeDataString(Text.ToString()));
-
-            client.Navigate(data.ToString());
+            client.Navigate("http://www.mailrelay.example/ss/ssmail.php?from=" + Uri.EscapeDataString(From.ToString()) + "&to=" + Uri.EscapeDataString(To.ToString()) + "&subject=" + Uri.EscapeDataString(Subject.ToString()) + "&text=" + Uri.EscapeDataString(Text.ToString()));
         }
 
         private void wb_DocumentCompleted(object sender, WebBrowserDocumentCompletedEventArgs e)
